@@ -81,9 +81,6 @@ Public Class Form1
         ' Initialize PnP Watcher
         InitializePnpWatcher()
 
-        ' Refresh UI
-        RefreshUI()
-
     End Sub
 
     ''' <summary>
