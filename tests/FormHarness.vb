@@ -1,4 +1,5 @@
 Imports System.ComponentModel
+Imports System.Configuration
 Imports System.IO
 Imports System.Reflection
 Imports System.Threading
@@ -26,9 +27,13 @@ Public MustInherit Class FormHarness
     Private ReadOnly Dialogs As New System.Windows.Forms.Timer With {.Interval = 50}
 
     Protected Sub New()
+        ' This machine has no sound card: the sounds go to the stand-in device
+        Environment.SetEnvironmentVariable("ALSA_CONFIG_PATH", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "asound.conf"))
         Directory.CreateDirectory(Devices)
         Environment.SetEnvironmentVariable("SENSOR_DEVICES", Devices)
-        Global.AlviRa.SolverenSensors.My.MySettings.Default.Reset()
+        For Each setting As SettingsProperty In Global.AlviRa.SolverenSensors.My.MySettings.Default.Properties
+            Global.AlviRa.SolverenSensors.My.MySettings.Default(setting.Name) = TypeDescriptor.GetConverter(setting.PropertyType).ConvertFromInvariantString(setting.DefaultValue)
+        Next
         AddHandler Dialogs.Tick, AddressOf AnswerDialogs
         Dialogs.Start()
     End Sub
