@@ -1005,14 +1005,16 @@ Public Class Form1
             SaveFileDialog1.InitialDirectory = CaptureDirectory
             SaveFileDialog1.FileName = [String].Format("{0:D4}{1:D2}{2:D2}-{3:D2}{4:D2}{5:D2}.txt", Date.Now.Year, Date.Now.Month, Date.Now.Day, Date.Now.Hour, Date.Now.Minute, Date.Now.Second)
             If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                ' The name is set before the overwrite prompt so that WriteToCaptureFile can write
-                ' the header. Cancel resets it, but the chosen directory is still remembered.
-                CaptureFilename = Path.GetFileName(SaveFileDialog1.FileName)
+                ' The name is set only once the overwrite prompt is answered, so that no reading is
+                ' written to the file while the prompt is open, and before WriteToCaptureFile writes
+                ' the header. Cancel leaves it empty, but the chosen directory is still remembered.
                 CaptureDirectory = Path.GetDirectoryName(SaveFileDialog1.FileName)
                 ' The dialog's OverwritePrompt is False, so this prompt decides. Yes appends
                 ' without a new header, No recreates the file with a header, and Cancel aborts.
                 If File.Exists(SaveFileDialog1.FileName) = True Then
                     Select Case MessageBox.Show([String].Format("The capture file '{0}' already exists!", SaveFileDialog1.FileName) + Environment.NewLine + Environment.NewLine + "Click 'Yes' to append data to the existing file or 'No' to overwrite the file. Click 'Cancel' to abort capture.", My.Application.Info.ProductName, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Exclamation)
+                        Case DialogResult.Yes
+                            CaptureFilename = Path.GetFileName(SaveFileDialog1.FileName)
                         Case DialogResult.No
                             ' Delete file content
                             Try
@@ -1021,12 +1023,14 @@ Public Class Form1
                                 File.Delete(SaveFileDialog1.FileName)
                             Catch
                             End Try
+                            CaptureFilename = Path.GetFileName(SaveFileDialog1.FileName)
                             WriteToCaptureFile("DATE,TIME,X,Y,Z")
                         Case DialogResult.Cancel
                             CaptureFilename = String.Empty
                             Exit Sub
                     End Select
                 Else
+                    CaptureFilename = Path.GetFileName(SaveFileDialog1.FileName)
                     WriteToCaptureFile("DATE,TIME,X,Y,Z")
                 End If
                 ' Starts the blink cycle. The toggle is red for 1000 ms and transparent for 500
