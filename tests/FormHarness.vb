@@ -90,7 +90,11 @@ Public MustInherit Class FormHarness
     End Sub
 
     Protected Shared Function Field(owner As Object, name As String) As Object
-        Return owner.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(owner)
+        Dim type = owner.GetType()
+        While type.GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic) Is Nothing
+            type = type.BaseType
+        End While
+        Return type.GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(owner)
     End Function
 
     Private Sub AnswerDialogs(sender As Object, e As EventArgs)
