@@ -41,9 +41,9 @@ Public MustInherit Class FormHarness
     ''' <summary>
     ''' Writes a G Sensor device file in one step, so that no reader sees half of it.
     ''' </summary>
-    Protected Sub WriteDevice(Optional data As String = "1 12 65486 64", Optional state As String = "Ready", Optional typeId As String = SensorTypeId, Optional name As String = "GSensor")
-        Dim target = Path.Combine(Devices, name & ".sensor")
-        Dim temp = Path.Combine(Devices, name & ".tmp")
+    Protected Sub WriteDevice(Optional data As String = "1 12 65486 64", Optional state As String = "Ready", Optional typeId As String = SensorTypeId)
+        Dim target = Path.Combine(Devices, "GSensor.sensor")
+        Dim temp = Path.Combine(Devices, "GSensor.tmp")
         File.WriteAllLines(temp, {"FriendlyName=G Sensor", "Description=Accelerometer with hotkey", "Manufacturer=Test Maker",
                                   "Model=GS-1", "SerialNumber=0042", "SensorId=1B1A4C2E-0000-0000-0000-000000000042",
                                   "TypeId=" & typeId, "CategoryId=CD09DAF1-3B2E-4C3D-B598-B5E5FF93FD46",
@@ -52,10 +52,9 @@ Public MustInherit Class FormHarness
         If File.Exists(target) Then File.Replace(temp, target, Nothing) Else File.Move(temp, target)
     End Sub
 
-    Protected Function Open() As Form1
+    Protected Sub Open()
         Window = New Form1("Test Maker")
-        Return Window
-    End Function
+    End Sub
 
     Protected Function Find(Of T As Control)(name As String) As T
         Return DirectCast(Window.Controls.Find(name, True)(0), T)
