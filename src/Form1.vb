@@ -247,6 +247,12 @@ Public Class Form1
     ''' </summary>
     Private Sub InitializeSensor()
 
+        ' The sensor found before raises no more events here, whatever this lookup finds
+        If _sensor IsNot Nothing Then
+            RemoveHandler _sensor.StateChanged, AddressOf Sensor_StateChanged_Delegate
+            RemoveHandler _sensor.DataReportChanged, AddressOf Sensor_DataReportChanged_Delegate
+        End If
+
         Try
             Dim sensorList As SensorList(Of Sensor) = SensorManager.GetAllSensors()
 
@@ -572,9 +578,9 @@ Public Class Form1
         ' keep only the last (n) values of each list
         ' compute the average of the remaining values
         If chkAverageXYZValues.Checked = True Then
-            Dim sumX As Short = Nothing
-            Dim sumY As Short = Nothing
-            Dim sumZ As Short = Nothing
+            Dim sumX As Integer = Nothing
+            Dim sumY As Integer = Nothing
+            Dim sumZ As Integer = Nothing
             AverageX.Add(signedXAxis)
             ' When n is lowered, several of the oldest entries are dropped at once so the list
             ' never exceeds n. For example, with n = 3 and four stored values, the first one is

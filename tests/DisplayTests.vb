@@ -48,7 +48,7 @@ Public Class DisplayTests
         Find(Of NumericUpDown)("numAveragingNumbers").Value = 3
         Window.btnSetAutoUpdateDataReport.PerformClick()
 
-        For Each average In {"10|10", "20|15", "31|20", "40|30"}
+        For Each average In {"10|10", "20|15", "31|20", "40|30", "20000|6690", "20002|13347"}
             WriteDevice("1 " & average.Split("|"c)(0) & " 0 0")
             Assert.True(Pump(Function() Window.txtAccelX.Text = average.Split("|"c)(1)), average)
         Next

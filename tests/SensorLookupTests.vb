@@ -48,6 +48,7 @@ Public Class SensorLookupTests
     Public Sub ActivateTheSensorGrantsADeniedSensor()
         WriteDevice()
         Open()
+        Window.btnSetAutoUpdateDataReport.PerformClick()
         WriteDevice(state:="AccessDenied")
         Assert.True(Pump(Function() Window.btnActivateSensor.Text = "Activate the sensor"))
         Assert.Equal(Color.Yellow, Window.btnActivateSensor.BackColor)
@@ -57,6 +58,10 @@ Public Class SensorLookupTests
         Assert.Equal("Ready", Window.txtSensorState.Text)
         Assert.False(Window.btnActivateSensor.Visible)
         Assert.Contains("State=Ready", File.ReadAllLines(Path.Combine(Devices, "GSensor.sensor")))
+        ' The denied sensor, which sent data reports, sends them here no more
+        Assert.Equal("False", Window.txtAutoUpdateDataReport.Text)
+        WriteDevice("1 5 5 5")
+        Assert.False(Pump(Function() Window.txtAccelX.Text = "5", 500))
     End Sub
 
     <Fact>
