@@ -681,7 +681,8 @@ Public Class Form1
         End Select
 
         ' Write the value into a file
-        WriteToCaptureFile(String.Format("{0:D4}-{1:D2}-{2:D2},{3:D2}:{4:D2}:{5:D2}.{6:D3},", Date.Now.Year, Date.Now.Month, Date.Now.Day, Date.Now.Hour, Date.Now.Minute, Date.Now.Second, Date.Now.Millisecond) + txtAccelX.Text + "," + txtAccelY.Text + "," + txtAccelZ.Text)
+        Dim readAt As Date = Date.Now
+        WriteToCaptureFile(String.Format("{0:D4}-{1:D2}-{2:D2},{3:D2}:{4:D2}:{5:D2}.{6:D3},", readAt.Year, readAt.Month, readAt.Day, readAt.Hour, readAt.Minute, readAt.Second, readAt.Millisecond) + txtAccelX.Text + "," + txtAccelY.Text + "," + txtAccelZ.Text)
 
     End Sub
 
@@ -1024,10 +1025,12 @@ Public Class Form1
                         Case DialogResult.No
                             ' Delete file content
                             Try
-                                ' If the delete fails, the header is appended after the old
-                                ' content.
                                 File.Delete(SaveFileDialog1.FileName)
-                            Catch
+                            Catch ex As Exception
+                                ' A file that can't be deleted is not captured to, so that no
+                                ' capture is mixed into its old content.
+                                MessageBox.Show("Error writing to capture file: " + Environment.NewLine + ex.Message, My.Application.Info.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                                Exit Sub
                             End Try
                             CaptureFilename = Path.GetFileName(SaveFileDialog1.FileName)
                             WriteToCaptureFile("DATE,TIME,X,Y,Z")
