@@ -11,7 +11,7 @@ Public Class CaptureTests
     Private Sub StartCapture(file As String)
         WriteDevice()
         Open()
-        Find(Of CheckBox)("chkPollAccelerometerData").CheckState = CheckState.Checked
+        Poll()
         SaveAs = file
         MouseClick(Toggle())
     End Sub

@@ -3,10 +3,6 @@ Imports System.Reflection
 Public Class DisplayTests
     Inherits FormHarness
 
-    Private Sub Poll()
-        Find(Of CheckBox)("chkPollAccelerometerData").CheckState = CheckState.Checked
-    End Sub
-
     ' Each reading carries its own Z, so that the test knows when the window has shown it
     Private Function Reading(x As Integer, z As Integer) As Boolean
         WriteDevice("1 " & x & " 65486 " & z)

@@ -56,6 +56,10 @@ Public MustInherit Class FormHarness
         Window = New Form1("Test Maker")
     End Sub
 
+    Protected Sub Poll()
+        Find(Of CheckBox)("chkPollAccelerometerData").CheckState = CheckState.Checked
+    End Sub
+
     Protected Function Find(Of T As Control)(name As String) As T
         Return DirectCast(Window.Controls.Find(name, True)(0), T)
     End Function

@@ -8,7 +8,7 @@ Public Class SolverenSensorTests
     Public Sub PollingShowsEachReading()
         WriteDevice("1 12 65486 64")
         Open()
-        Find(Of CheckBox)("chkPollAccelerometerData").CheckState = CheckState.Checked
+        Poll()
 
         Assert.True(Pump(Function() Window.txtAccelY.Text = "-50"))
         Assert.Equal({"12", "-50", "64"}, {Window.txtAccelX.Text, Window.txtAccelY.Text, Window.txtAccelZ.Text})
