@@ -619,11 +619,11 @@ Public Class Form1
         End If
 
         ' Refresh the track bar
-        TrackBarX.Value = Math.Max(-255, Math.Min(255, signedXAxis))
+        TrackBarX.Value = Math.Max(TrackBarX.Minimum, Math.Min(TrackBarX.Maximum, signedXAxis))
         ' Each axis is clamped to the designer's -255..255 track bar range. For example, 300 shows
         ' as 255 and -400 as -255.
-        TrackBarY.Value = Math.Max(-255, Math.Min(255, signedYAxis))
-        TrackBarZ.Value = Math.Max(-255, Math.Min(255, signedZAxis))
+        TrackBarY.Value = Math.Max(TrackBarY.Minimum, Math.Min(TrackBarY.Maximum, signedYAxis))
+        TrackBarZ.Value = Math.Max(TrackBarZ.Minimum, Math.Min(TrackBarZ.Maximum, signedZAxis))
 
         ' Grab and lock the value for each axis
         If radMinX.Checked = True Then
